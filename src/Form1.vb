@@ -83,7 +83,8 @@ Public Class Form1
 
         If Not String.IsNullOrEmpty(selectedFont) Then
             ' TextBox2 gets this same Font instance, so both controls always show the chosen
-            ' family, style and size together.
+            ' family, style and size together. A style that the family lacks gives way to one it has.
+            selectedStyle = AvailableStyle(selectedFont, selectedStyle)
             Label1.Font = New Font(selectedFont, Convert.ToInt32(NumericUpDown1.Value), selectedStyle)
             Label1.Text = "The quick brown fox jumps over the lazy dog."
             Label2.Text = $"Font: {selectedFont}, Style: {selectedStyle}, Size: {NumericUpDown1.Value}"
@@ -91,9 +92,9 @@ Public Class Form1
 
 
             ' Update style preview labels
-            LabelNormal.Font = New Font(selectedFont, 16, FontStyle.Regular)
-            LabelBold.Font = New Font(selectedFont, 16, FontStyle.Bold)
-            LabelItalic.Font = New Font(selectedFont, 16, FontStyle.Italic)
+            LabelNormal.Font = New Font(selectedFont, 16, AvailableStyle(selectedFont, FontStyle.Regular))
+            LabelBold.Font = New Font(selectedFont, 16, AvailableStyle(selectedFont, FontStyle.Bold))
+            LabelItalic.Font = New Font(selectedFont, 16, AvailableStyle(selectedFont, FontStyle.Italic))
             LabelNormal.Text = "Normal Style Sample"
             LabelBold.Text = "Bold Style Sample"
             LabelItalic.Text = "Italic Style Sample"
@@ -106,6 +107,17 @@ Public Class Form1
             LabelItalic.Text = ""
         End If
     End Sub
+
+    ' The Font constructor throws for a style that the family lacks, so such a style gives way
+    ' to the first of Regular, Bold and Italic that the family has, else to Bold Italic.
+    Private Function AvailableStyle(familyName As String, style As FontStyle) As FontStyle
+        Using family As New FontFamily(familyName)
+            For Each candidate In {style, FontStyle.Regular, FontStyle.Bold, FontStyle.Italic}
+                If family.IsStyleAvailable(candidate) Then Return candidate
+            Next
+        End Using
+        Return FontStyle.Bold Or FontStyle.Italic
+    End Function
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         SaveFontsToFile()
@@ -205,10 +217,11 @@ Public Class Form1
 
             Dim flowLayoutPanel As New FlowLayoutPanel() With {.Dock = DockStyle.Fill, .AutoScroll = True}
             For Each selectedFont In ListBox1.SelectedItems
-                ' Every batch sample uses 16 point Regular, not the chosen style or size.
+                ' Every batch sample uses 16 point Regular, or the style that a family without
+                ' Regular has, not the chosen style or size.
                 Dim fontLabel As New Label() With {
                 .Text = "The quick brown fox jumps over the lazy dog.",
-                .Font = New Font(selectedFont.ToString(), 16),
+                .Font = New Font(selectedFont.ToString(), 16, AvailableStyle(selectedFont.ToString(), FontStyle.Regular)),
                 .AutoSize = True
             }
                 flowLayoutPanel.Controls.Add(fontLabel)
@@ -217,6 +230,7 @@ Public Class Form1
             previewForm.Controls.Add(flowLayoutPanel)
             previewForm.ClientSize = New Size(400, 300)
             previewForm.ShowDialog()
+            previewForm.Dispose()
         Else
             MessageBox.Show("Please select one or more fonts for a batch preview.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
