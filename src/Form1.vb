@@ -162,8 +162,7 @@ Public Class Form1
             For Each item In ListBox1.SelectedItems
                 selectedFonts.Add(item)
             Next
-            Dim fontNames As String = String.Join(Environment.NewLine, selectedFonts)
-            Clipboard.SetText(fontNames)
+            Clipboard.SetText(String.Join(Environment.NewLine, selectedFonts))
             MessageBox.Show("Font names copied to clipboard!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             MessageBox.Show("Please select at least one font to copy.", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -257,10 +256,8 @@ Public Class Form1
                 Using g As Graphics = Graphics.FromImage(bmp)
                     g.Clear(Color.White)
 
-                    ' Get the current font from Label1
-                    Dim currentFont As Font = Label1.Font
                     ' The image always uses black text, whatever colour was picked for Label1.
-                    g.DrawString(Label1.Text, currentFont, Brushes.Black, New PointF(10, 30))
+                    g.DrawString(Label1.Text, Label1.Font, Brushes.Black, New PointF(10, 30))
                 End Using
                 bmp.Save(saveFileDialog.FileName, ImageFormat.Png)
 
